@@ -67,6 +67,44 @@ Public Class Form1
         AddHandler Me.Load, AddressOf Form1_Load
     End Sub
 
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Einstellungen lesen
+        vb_path = My.Settings.vb_path
+        id_date = My.Settings.id_date
+        id_path = My.Settings.id_path
+        id_list = My.Settings.id_list
+        id_number = My.Settings.id_number
+        id_count = My.Settings.id_count
+        id_count_new = My.Settings.id_count_new
+        id_index = My.Settings.id_index
+        id_idx_del = My.Settings.id_idx_del
+        id_idx_read = My.Settings.id_idx_read
+        id_ab_msg = My.Settings.id_ab_msg
+        id_ab_date = My.Settings.id_ab_date
+        id_ab_number = My.Settings.id_ab_number
+
+        vb_conn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" + vb_path + ";Extended Properties=dBASE IV;User ID=Admin;Password=")
+        vb_dev_sql = "SELECT * FROM FritzFon.dbf;"
+        vb_cmd = New OleDbCommand(vb_dev_sql, vb_conn)
+        vb_da = New OleDbDataAdapter(vb_cmd)
+        vb_ds = New DataSet()
+
+        ' Jede Änderung der Anrufliste veröffentlicht sie neu.
+        fwatch = New FileSystemWatcher(vb_path, "FritzFon.dbf")
+        AddHandler fwatch.Changed, AddressOf fwatch_event
+        fwatch.EnableRaisingEvents = True
+
+        ' The IPS thread runs until the process ends; it keeps no program alive on its own.
+        ips_I_soap = New IPS.IIPSsoap(Me)
+        ips_T_thread = New Thread(AddressOf ips_I_soap.main)
+        ips_T_thread.IsBackground = True
+        ips_T_thread.Start()
+
+        AddHandler tray.MouseClick, AddressOf tray_MouseClick
+
+        fwatch_event(fwatch, Nothing)
+    End Sub
+
     Public Sub fwatch_event(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs)
         Dim voicebox_str_date As String
         Dim voicebox_str_number As String

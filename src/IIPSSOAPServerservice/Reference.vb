@@ -533,4 +533,38 @@ Namespace IIPSSOAPServerservice
         End Property
     End Class
     
+    ''' <summary>
+    ''' How a session's filter list works: an exclude filter passes every message but those listed.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.3082"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.SoapTypeAttribute([Namespace]:="urn:UIPSTypes")>  _
+    Public Enum TIPSFilterType
+        
+        ftIncludeFilter
+        
+        ftExcludeFilter
+    End Enum
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053")>  _
+    Public Delegate Sub IsSessionValidCompletedEventHandler(ByVal sender As Object, ByVal e As IsSessionValidCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053")>  _
+    Public Delegate Sub StartSessionCompletedEventHandler(ByVal sender As Object, ByVal e As StartSessionCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053")>  _
+    Public Delegate Sub AddSessionFilterCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053")>  _
+    Public Delegate Sub RemoveSessionFilterCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053")>  _
+    Public Delegate Sub ClearSessionFilterCompletedEventHandler(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053")>  _
+    Public Delegate Sub GetSessionFilterCompletedEventHandler(ByVal sender As Object, ByVal e As GetSessionFilterCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053")>  _
+    Public Delegate Sub GetSessionMessagesCompletedEventHandler(ByVal sender As Object, ByVal e As GetSessionMessagesCompletedEventArgs)
+    
 End Namespace

@@ -46,7 +46,7 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://192.168.0.10:3773/soap/IIPSVariableManager")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:3773/soap/IIPSVariableManager")>  _
         Public Property FritzFonCtl_IIPSVariableManagerservice_IIPSVariableManagerservice() As String
             Get
                 Return CType(Me("FritzFonCtl_IIPSVariableManagerservice_IIPSVariableManagerservice"),String)
@@ -59,13 +59,169 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://192.168.0.10:3773/soap/IIPSSOAPServer")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:3773/soap/IIPSSOAPServer")>  _
         Public Property FritzFonCtl_IIPSSOAPServerservice_IIPSSOAPServerservice() As String
             Get
                 Return CType(Me("FritzFonCtl_IIPSSOAPServerservice_IIPSSOAPServerservice"),String)
             End Get
             Set
                 Me("FritzFonCtl_IIPSSOAPServerservice_IIPSSOAPServerservice") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Anrufliste")>  _
+        Public Property vb_path() As String
+            Get
+                Return CType(Me("vb_path"),String)
+            End Get
+            Set
+                Me("vb_path") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("11001")>  _
+        Public Property id_count_new() As UShort
+            Get
+                Return CType(Me("id_count_new"),UShort)
+            End Get
+            Set
+                Me("id_count_new") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("11002")>  _
+        Public Property id_index() As UShort
+            Get
+                Return CType(Me("id_index"),UShort)
+            End Get
+            Set
+                Me("id_index") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("11003")>  _
+        Public Property id_ab_msg() As UShort
+            Get
+                Return CType(Me("id_ab_msg"),UShort)
+            End Get
+            Set
+                Me("id_ab_msg") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("11004")>  _
+        Public Property id_ab_date() As UShort
+            Get
+                Return CType(Me("id_ab_date"),UShort)
+            End Get
+            Set
+                Me("id_ab_date") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("11005")>  _
+        Public Property id_ab_number() As UShort
+            Get
+                Return CType(Me("id_ab_number"),UShort)
+            End Get
+            Set
+                Me("id_ab_number") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("11006")>  _
+        Public Property id_date() As UShort
+            Get
+                Return CType(Me("id_date"),UShort)
+            End Get
+            Set
+                Me("id_date") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("11007")>  _
+        Public Property id_number() As UShort
+            Get
+                Return CType(Me("id_number"),UShort)
+            End Get
+            Set
+                Me("id_number") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("11008")>  _
+        Public Property id_path() As UShort
+            Get
+                Return CType(Me("id_path"),UShort)
+            End Get
+            Set
+                Me("id_path") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("11009")>  _
+        Public Property id_count() As UShort
+            Get
+                Return CType(Me("id_count"),UShort)
+            End Get
+            Set
+                Me("id_count") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("11010")>  _
+        Public Property id_list() As UShort
+            Get
+                Return CType(Me("id_list"),UShort)
+            End Get
+            Set
+                Me("id_list") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("11011")>  _
+        Public Property id_idx_read() As UShort
+            Get
+                Return CType(Me("id_idx_read"),UShort)
+            End Get
+            Set
+                Me("id_idx_read") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("11012")>  _
+        Public Property id_idx_del() As UShort
+            Get
+                Return CType(Me("id_idx_del"),UShort)
+            End Get
+            Set
+                Me("id_idx_del") = value
             End Set
         End Property
     End Class
