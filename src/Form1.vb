@@ -434,8 +434,6 @@ Namespace IPS
                                 vb_cmd_del = New OleDbCommand(update_sql_del, vb_conn_del)
                                 vb_cmd_del.Parameters.AddWithValue("@DATUM", If(MeFrm.voicebox_date(row_num_del), ""))
                                 vb_cmd_del.Parameters.AddWithValue("@ZEIT", If(MeFrm.voicebox_time(row_num_del), ""))
-                                vb_cmd_del.ExecuteNonQuery()
-                                vb_conn_del.Close()
 
                                 ' GetFileName drops any directory in the stored name, so the file
                                 ' removed always lies in vb_path.
@@ -476,6 +474,11 @@ Namespace IPS
                                     ReDim MeFrm.voicebox_time(0)
                                     ReDim MeFrm.voicebox_fname(0)
                                 End If
+
+                                ' The log changes last: the watcher's rebuild then follows this
+                                ' shift instead of racing it.
+                                vb_cmd_del.ExecuteNonQuery()
+                                vb_conn_del.Close()
 
                         End Select
 

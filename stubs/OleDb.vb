@@ -133,7 +133,11 @@ Namespace Global.System.Data.OleDb
             Dim pos As Integer = 32
             Dim offset As Integer = 1
             Me.fileName = fileName
-            data = File.ReadAllBytes(fileName)
+            ' Shared as Jet shares it: a watcher may read while a writer still holds the file.
+            Using stream As New FileStream(fileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), buffer As New MemoryStream()
+                stream.CopyTo(buffer)
+                data = buffer.ToArray()
+            End Using
             While data(pos) <> &HD
                 names.Add(Ansi.GetString(data, pos, 11).Split(ChrW(0))(0))
                 types.Add(ChrW(data(pos + 11)))
@@ -205,7 +209,7 @@ Namespace Global.System.Data.OleDb
             Dim target As Integer = Field(column)
             Dim bytes As Byte() = Ansi.GetBytes(value.PadRight(lengths(target)).Substring(0, lengths(target)))
             Dim count As Integer = 0
-            Using stream As New FileStream(fileName, FileMode.Open, FileAccess.Write)
+            Using stream As New FileStream(fileName, FileMode.Open, FileAccess.Write, FileShare.ReadWrite)
                 For Each start As Integer In Records
                     If Text(start, Field(keys(0))) = CStr(keyValues(0)) AndAlso Text(start, Field(keys(1))) = CStr(keyValues(1)) Then
                         stream.Seek(start + offsets(target), SeekOrigin.Begin)

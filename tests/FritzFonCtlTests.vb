@@ -8,27 +8,12 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' The server stand-in on a free loopback port, shared by all tests, and the folder that holds their
-''' copies of the sample log.
+''' The folder that holds the tests' copies of the sample log.
 ''' </summary>
-Public Class ServerFixture
+Public Class LogFolder
     Implements IDisposable
 
-    Public ReadOnly Port As Integer = FreePort()
-    Public ReadOnly Server As New IPSServer(Port)
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-    Public IdBase As Integer = 1000
-
-    Public Sub New()
-        Server.Start()
-    End Sub
-
-    Public Shared Function FreePort() As Integer
-        Dim listener As New TcpListener(IPAddress.Loopback, 0)
-        listener.Start()
-        FreePort = CType(listener.LocalEndpoint, IPEndPoint).Port
-        listener.Stop()
-    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Directory.Delete(Folder, True)
@@ -36,27 +21,33 @@ Public Class ServerFixture
 End Class
 
 ''' <summary>
-''' Each test loads its own Form1 with its own variable IDs: the IPS threads of earlier forms run
-''' until the process ends and so answer none of its messages.
+''' Each test loads its own Form1 against its own server stand-in: the IPS threads of earlier forms
+''' run until the process ends, and their messages would reach its session.
 ''' </summary>
 Public Class FritzFonCtlTests
-    Implements IClassFixture(Of ServerFixture)
+    Implements IClassFixture(Of LogFolder)
 
     Private Const Header As String = "<table width='95%' align='center'><tr><td></td><td><b>Datum</b></td><td><b>Rufnummer</b></td><td><b>Kontakt</b></td><td><b>Nebenstelle</b></td><td><b>Nachricht</b></td></tr>"
 
-    Private ReadOnly fixture As ServerFixture
-    Private ReadOnly server As IPSServer
+    Private ReadOnly logs As LogFolder
+    Private server As IPSServer
     Private folder As String
 
-    Public Sub New(ByVal fixture As ServerFixture)
-        Me.fixture = fixture
-        server = fixture.Server
+    Public Sub New(ByVal logs As LogFolder)
+        Me.logs = logs
     End Sub
 
+    Private Shared Function FreePort() As Integer
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        FreePort = CType(listener.LocalEndpoint, IPEndPoint).Port
+        listener.Stop()
+    End Function
+
     Private Function CopySample() As String
-        folder = Path.Combine(fixture.Folder, Path.GetRandomFileName())
+        folder = Path.Combine(logs.Folder, Path.GetRandomFileName())
         Directory.CreateDirectory(folder)
-        For Each sample As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sample"))
+        For Each sample As String In Directory.GetFiles(Path.Combine(Path.GetDirectoryName(GetType(FritzFonCtlTests).Assembly.Location), "sample"))
             File.Copy(sample, Path.Combine(folder, Path.GetFileName(sample)))
         Next
         Return folder
@@ -68,19 +59,16 @@ Public Class FritzFonCtlTests
     ''' </summary>
     Private Function LoadForm(ByVal logFolder As String) As Form1
         Dim settings As Global.FritzFonCtl.My.MySettings = Global.FritzFonCtl.My.MySettings.Default
-        Dim ids As String() = {"id_count_new", "id_index", "id_ab_msg", "id_ab_date", "id_ab_number", "id_date", "id_number", "id_path", "id_count", "id_list", "id_idx_read", "id_idx_del"}
-        Dim sessions As Integer = server.SessionCount
+        Dim port As Integer = FreePort()
         Dim form As Form1
+        server = New IPSServer(port)
+        server.Start()
         settings.vb_path = logFolder
-        settings.FritzFonCtl_IIPSVariableManagerservice_IIPSVariableManagerservice = "http://localhost:" & fixture.Port & "/soap/IIPSVariableManager"
-        settings.FritzFonCtl_IIPSSOAPServerservice_IIPSSOAPServerservice = "http://localhost:" & fixture.Port & "/soap/IIPSSOAPServer"
-        fixture.IdBase += 100
-        For i As Integer = 0 To ids.Length - 1
-            settings(ids(i)) = CUShort(fixture.IdBase + i)
-        Next
+        settings.FritzFonCtl_IIPSVariableManagerservice_IIPSVariableManagerservice = "http://localhost:" & port & "/soap/IIPSVariableManager"
+        settings.FritzFonCtl_IIPSSOAPServerservice_IIPSSOAPServerservice = "http://localhost:" & port & "/soap/IIPSSOAPServer"
         form = New Form1()
         form.Show()
-        WaitFor(Function() server.SessionCount > sessions AndAlso server.Queued = 0)
+        WaitFor(Function() server.SessionCount = 1 AndAlso server.Queued = 0)
         Return form
     End Function
 
@@ -186,7 +174,7 @@ Public Class FritzFonCtlTests
         Assert.Equal(2.5, server.Value(9001))
         Assert.Equal(True, server.Value(9002))
         Assert.Null(server.Value(9003))
-        Global.FritzFonCtl.My.MySettings.Default.FritzFonCtl_IIPSVariableManagerservice_IIPSVariableManagerservice = "http://localhost:" & ServerFixture.FreePort() & "/soap/IIPSVariableManager"
+        Global.FritzFonCtl.My.MySettings.Default.FritzFonCtl_IIPSVariableManagerservice_IIPSVariableManagerservice = "http://localhost:" & FreePort() & "/soap/IIPSVariableManager"
         Assert.False(New IPS.IIPSsoap(form).SetValue(9004, 1))
     End Sub
 End Class

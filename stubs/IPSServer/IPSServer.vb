@@ -46,20 +46,23 @@ Public Class IPSServer
     End Sub
 
     ''' <summary>
-    ''' Serves each request on its own pool thread, so that a waiting GetSessionMessages holds up
-    ''' no write. Nothing here keeps a process alive.
+    ''' Serves each request on a thread of its own, so that a waiting GetSessionMessages holds up
+    ''' no write and starves no thread pool. Nothing here keeps a process alive.
     ''' </summary>
     Public Sub Start()
-        Dim accept As Thread
         listener.Start()
-        accept = New Thread(Sub()
-                                While True
-                                    Dim context As HttpListenerContext = listener.GetContext()
-                                    ThreadPool.QueueUserWorkItem(Sub(state) Answer(context))
-                                End While
-                            End Sub)
-        accept.IsBackground = True
-        accept.Start()
+        Serve(Sub()
+                  While True
+                      Dim context As HttpListenerContext = listener.GetContext()
+                      Serve(Sub() Answer(context))
+                  End While
+              End Sub)
+    End Sub
+
+    Private Shared Sub Serve(ByVal work As ThreadStart)
+        Dim worker As New Thread(work)
+        worker.IsBackground = True
+        worker.Start()
     End Sub
 
     ''' <summary>
