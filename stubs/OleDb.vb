@@ -2,7 +2,6 @@
 ' is not implemented). FritzFonCtl.vbproj compiles it into the program when not on Windows. It holds
 ' only the members the program calls and works on the real .dbf file named in the SQL, in the folder
 ' that the connection's Data Source names.
-Imports System.Collections.Generic
 Imports System.Globalization
 Imports System.IO
 Imports System.Text
@@ -21,12 +20,9 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         ''' <summary>
-        ''' The database is the folder: it must exist.
+        ''' The database is the folder: each command opens its file itself.
         ''' </summary>
         Public Sub Open()
-            If Not Directory.Exists(Folder) Then
-                Throw New InvalidOperationException("Data Source not found: " + Folder)
-            End If
         End Sub
 
         Public Sub Close()

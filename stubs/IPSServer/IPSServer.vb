@@ -28,11 +28,12 @@ Public Class IPSServer
     End Sub
 
     Public Shared Sub Main(ByVal args As String())
-        Dim server As New IPSServer(If(args.Length > 0, Integer.Parse(args(0)), 3773))
+        Dim port As Integer = If(args.Length > 0, Integer.Parse(args(0)), 3773)
+        Dim server As New IPSServer(port)
         Dim line As String
         Dim parts As String()
         server.Start()
-        Console.WriteLine("IPS stand-in on port " + If(args.Length > 0, args(0), "3773"))
+        Console.WriteLine("IPS stand-in on port " + port.ToString())
         line = Console.ReadLine()
         While line IsNot Nothing
             parts = line.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
