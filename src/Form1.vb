@@ -208,8 +208,12 @@ Public Class Form1
                 End If
                 row_count -= 1
             Next
-            ' Length - 2 drops the trailing spare slot. With no voicebox rows the arrays end up
-            ' empty, and the Length checks below see zero.
+        Catch ex
+            ' A connection left open by a failed Fill could not be opened by the next event.
+            vb_conn.Close()
+        Finally
+            ' Length - 2 drops the trailing spare slot, also when an error ended the reading early.
+            ' With no voicebox rows the arrays end up empty, and the Length checks below see zero.
             ReDim Preserve voicebox_number(voicebox_number.Length - 2)
             ReDim Preserve voicebox_date(voicebox_date.Length - 2)
             ReDim Preserve voicebox_time(voicebox_time.Length - 2)
@@ -222,7 +226,6 @@ Public Class Form1
             ReDim Preserve list_type(list_type.Length - 2)
             ReDim Preserve list_name(list_name.Length - 2)
 
-        Catch ex
         End Try
 
         ips_I_soap.SetValue(id_count_new, count_new)
@@ -290,13 +293,13 @@ Public Class Form1
 
             voicebox_str_date = list_date(i).Substring(6, 2) + "." + list_date(i).Substring(4, 2) + "." + list_date(i).Substring(0, 4) + " " + list_time(i).Substring(0, 2) + ":" + list_time(i).Substring(2, 2) + ":" + list_time(i).Substring(4, 2)
             ' list_length is a string compared as a number. Durations of 60 seconds or more show
-            ' 01 plus the remainder, so 75 becomes "01:15". Zero or less shows a plain 00:00
-            ' without bold.
+            ' the minutes and the remaining seconds, so 75 becomes "01:15" and 135 "02:15". Zero or
+            ' less shows a plain 00:00 without bold.
             If list_length(i) > 0 Then
                 If list_length(i) < 60 Then
                     list_str_duration = "<b>00:" + list_length(i) + "</b>"
                 Else
-                    list_str_duration = "<b>01:" + (list_length(i) - 60).ToString() + "</b>"
+                    list_str_duration = "<b>" + (list_length(i) \ 60).ToString("00") + ":" + (list_length(i) Mod 60).ToString() + "</b>"
                 End If
                 ' Only the data cells are HTML-encoded. The icon and duration markup is built
                 ' here.
@@ -393,7 +396,11 @@ Namespace IPS
             Dim vb_del_file_path As String
             Dim i As Integer
 
-            ips_C_str_id = ips_I_soap.StartSession(IIPSSOAPServerservice.TIPSFilterType.ftExcludeFilter)
+            ' A server that can't be reached yet leaves no session: the loop's error path starts one.
+            Try
+                ips_C_str_id = ips_I_soap.StartSession(IIPSSOAPServerservice.TIPSFilterType.ftExcludeFilter)
+            Catch ex As Exception
+            End Try
             Do
                 Try
 
@@ -484,16 +491,19 @@ Namespace IPS
 
                     End If
                 Catch ex As Exception
+                    ' A read or delete that failed while its connection was open closes it here.
+                    If vb_conn IsNot Nothing Then vb_conn.Close()
+                    If vb_conn_del IsNot Nothing Then vb_conn_del.Close()
                     ' The message box blocks this loop until it is closed. Afterwards a lost
-                    ' session is replaced; a failed restart is ignored, so the next pass tries
-                    ' again.
+                    ' session is replaced; a server that can't be reached or a failed restart is
+                    ' ignored, so the next pass tries again.
                     MessageBox.Show("Fehler im IPS-COM-Thread:" + vbCrLf + ex.Message.ToString() + vbCrLf + If(ex.InnerException Is Nothing, "", ex.InnerException.ToString()), "Fehler", MessageBoxButtons.OK)
-                    If Not ips_I_soap.IsSessionValid(ips_C_str_id) Then
-                        Try
+                    Try
+                        If Not ips_I_soap.IsSessionValid(ips_C_str_id) Then
                             ips_C_str_id = ips_I_soap.StartSession(IIPSSOAPServerservice.TIPSFilterType.ftExcludeFilter)
-                        Catch ex2 As Exception
-                        End Try
-                    End If
+                        End If
+                    Catch ex2 As Exception
+                    End Try
                 End Try
             Loop
         End Sub

@@ -12,6 +12,7 @@ Namespace Global.System.Data.OleDb
     Public Class OleDbConnection
 
         Friend ReadOnly Folder As String
+        Private opened As Boolean
 
         Public Sub New(ByVal connectionString As String)
             Dim builder As New Common.DbConnectionStringBuilder()
@@ -20,12 +21,18 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         ''' <summary>
-        ''' The database is the folder: each command opens its file itself.
+        ''' The database is the folder: each command opens its file itself. As with Jet, a connection
+        ''' that is open already can't be opened again.
         ''' </summary>
         Public Sub Open()
+            If opened Then
+                Throw New InvalidOperationException("The connection is already open.")
+            End If
+            opened = True
         End Sub
 
         Public Sub Close()
+            opened = False
         End Sub
     End Class
 

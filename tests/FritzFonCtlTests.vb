@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Linq
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
@@ -107,7 +108,7 @@ Public Class FritzFonCtlTests
                      Row("Callinfailed", "08.12.2026 09:00:00", "0511234567", "Wagner", "21", "00:00") +
                      Row("Callinfailed", "07.12.2026 18:00:00", "0351234567", "Unbekannt", "21", "<b>00:20</b>") +
                      Row("Callinfailed", "06.12.2026 16:05:00", "0611234567", "Schulz", "21", "<b>00:10</b>") +
-                     Row("Callout", "05.12.2026 14:00:00", "0301234567", "Meier", "21", "<b>01:30</b>") +
+                     Row("Callout", "05.12.2026 14:00:00", "0301234567", "Meier", "21", "<b>02:30</b>") +
                      Row("Callin", "04.12.2026 11:11:11", "0711234567", "Schmidt &amp; Co", "22", "<b>00:45</b>") +
                      Row("Callinfailed", "03.12.2026 10:15:00", "0221234567", "Unbekannt", "21", "00:00") +
                      "</table>", server.Value(form.id_list))
@@ -130,6 +131,27 @@ Public Class FritzFonCtlTests
         Assert.Equal("-", server.Value(form.id_ab_number))
         Assert.Equal("", server.Value(form.id_date))
         Assert.Equal(0, server.Value(form.id_count))
+    End Sub
+
+    ''' <summary>
+    ''' A read that fails publishes the rows read before it, and the next change of the log is read
+    ''' anew: here an empty log, then a blank number in the oldest recording's row.
+    ''' </summary>
+    <Fact>
+    Public Sub AReadErrorPublishesTheRowsBeforeItAndTheNextChangeIsReadAgain()
+        Dim log As String = Path.Combine(CopySample(), "FritzFon.dbf")
+        Dim latin1 As Encoding = Encoding.GetEncoding(28591)
+        Dim bytes As Byte() = latin1.GetBytes(latin1.GetString(File.ReadAllBytes(log)).Replace("0891234567", New String(" "c, 10)))
+        Dim form As Form1
+        File.WriteAllBytes(log, {})
+        form = LoadForm(folder)
+        Assert.Equal("0/0", server.Value(form.id_ab_msg))
+        Using stream As New FileStream(log, FileMode.Open)
+            stream.Write(bytes, 0, bytes.Length)
+        End Using
+        WaitFor(Function() Equals(server.Value(form.id_count), 2))
+        Assert.Equal("1/2", server.Value(form.id_ab_msg))
+        Assert.Equal("0761234567|0351234567", server.Value(form.id_number))
     End Sub
 
     ''' <summary>
@@ -163,6 +185,46 @@ Public Class FritzFonCtlTests
         Assert.False(form.traymenu.Visible)
         onMouseClick.Invoke(form.tray, {New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)})
         Assert.True(form.traymenu.Visible)
+    End Sub
+
+    ''' <summary>
+    ''' The IPS thread's error box, once it shows.
+    ''' </summary>
+    Private Shared Function ErrorBox() As Form
+        Dim box As Form = Nothing
+        WaitFor(Function()
+                    box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Text = "Fehler")
+                    Return box IsNot Nothing
+                End Function)
+        Return box
+    End Function
+
+    Private Shared Sub CloseBox(ByVal box As Form)
+        box.Invoke(New MethodInvoker(Sub() box.DialogResult = DialogResult.OK))
+        WaitFor(Function() Not Application.OpenForms.Cast(Of Form)().Contains(box))
+    End Sub
+
+    ''' <summary>
+    ''' Without a server the IPS thread shows its error box at each pass and goes on; once the
+    ''' server is back, closing the box starts a session.
+    ''' </summary>
+    <Fact>
+    Public Sub AServerThatIsBackGetsASession()
+        Dim settings As Global.FritzFonCtl.My.MySettings = Global.FritzFonCtl.My.MySettings.Default
+        Dim port As Integer = FreePort()
+        Dim form As Form1
+        Dim box As Form
+        settings.vb_path = CopySample()
+        settings.FritzFonCtl_IIPSVariableManagerservice_IIPSVariableManagerservice = "http://localhost:" & port & "/soap/IIPSVariableManager"
+        settings.FritzFonCtl_IIPSSOAPServerservice_IIPSSOAPServerservice = "http://localhost:" & port & "/soap/IIPSSOAPServer"
+        form = New Form1()
+        form.Show()
+        CloseBox(ErrorBox())
+        box = ErrorBox()
+        server = New IPSServer(port)
+        server.Start()
+        CloseBox(box)
+        WaitFor(Function() server.SessionCount = 1)
     End Sub
 
     <Fact>

@@ -162,8 +162,9 @@ Public Class IPSServer
                 End SyncLock
                 Return "<return xsi:type=""xsd:string"">" + session + "</return>"
             Case "IsSessionValid"
+                ' A client that holds no session yet sends none.
                 SyncLock sessions
-                    Return "<return xsi:type=""xsd:boolean"">" + If(sessions.ContainsKey(args("SessionID")), "true", "false") + "</return>"
+                    Return "<return xsi:type=""xsd:boolean"">" + If(args.ContainsKey("SessionID") AndAlso sessions.ContainsKey(args("SessionID")), "true", "false") + "</return>"
                 End SyncLock
             Case "GetSessionMessages"
                 SyncLock sessions
