@@ -55,20 +55,29 @@ Public Class FritzFonCtlTests
     End Function
 
     ''' <summary>
-    ''' Shows Form1 as My.Application shows its main form, and waits until its IPS thread has a
-    ''' session with nothing queued: a message then reaches it alone.
+    ''' Shows Form1 as My.Application shows its main form, with its log in logFolder and its server
+    ''' on port.
+    ''' </summary>
+    Private Shared Function ShowForm(ByVal logFolder As String, ByVal port As Integer) As Form1
+        Dim settings As Global.FritzFonCtl.My.MySettings = Global.FritzFonCtl.My.MySettings.Default
+        Dim form As New Form1()
+        settings.vb_path = logFolder
+        settings.FritzFonCtl_IIPSVariableManagerservice_IIPSVariableManagerservice = "http://localhost:" & port & "/soap/IIPSVariableManager"
+        settings.FritzFonCtl_IIPSSOAPServerservice_IIPSSOAPServerservice = "http://localhost:" & port & "/soap/IIPSSOAPServer"
+        form.Show()
+        Return form
+    End Function
+
+    ''' <summary>
+    ''' Shows Form1 against a server stand-in, and waits until its IPS thread has a session with
+    ''' nothing queued: a message then reaches it alone.
     ''' </summary>
     Private Function LoadForm(ByVal logFolder As String) As Form1
-        Dim settings As Global.FritzFonCtl.My.MySettings = Global.FritzFonCtl.My.MySettings.Default
         Dim port As Integer = FreePort()
         Dim form As Form1
         server = New IPSServer(port)
         server.Start()
-        settings.vb_path = logFolder
-        settings.FritzFonCtl_IIPSVariableManagerservice_IIPSVariableManagerservice = "http://localhost:" & port & "/soap/IIPSVariableManager"
-        settings.FritzFonCtl_IIPSSOAPServerservice_IIPSSOAPServerservice = "http://localhost:" & port & "/soap/IIPSSOAPServer"
-        form = New Form1()
-        form.Show()
+        form = ShowForm(logFolder, port)
         WaitFor(Function() server.SessionCount = 1 AndAlso server.Queued = 0)
         Return form
     End Function
@@ -210,15 +219,9 @@ Public Class FritzFonCtlTests
     ''' </summary>
     <Fact>
     Public Sub AServerThatIsBackGetsASession()
-        Dim settings As Global.FritzFonCtl.My.MySettings = Global.FritzFonCtl.My.MySettings.Default
         Dim port As Integer = FreePort()
-        Dim form As Form1
         Dim box As Form
-        settings.vb_path = CopySample()
-        settings.FritzFonCtl_IIPSVariableManagerservice_IIPSVariableManagerservice = "http://localhost:" & port & "/soap/IIPSVariableManager"
-        settings.FritzFonCtl_IIPSSOAPServerservice_IIPSSOAPServerservice = "http://localhost:" & port & "/soap/IIPSSOAPServer"
-        form = New Form1()
-        form.Show()
+        ShowForm(CopySample(), port)
         CloseBox(ErrorBox())
         box = ErrorBox()
         server = New IPSServer(port)
