@@ -117,7 +117,7 @@ Public Class Form1
         Dim row_count As Integer
         Dim ex As Exception
 
-        Dim list_str_date As String
+        Dim list_str_icon As String
         Dim list_str_duration As String
 
         ' Any error while reading ends the loop early. Whatever was collected so far is still
@@ -279,16 +279,16 @@ Public Class Form1
             If i = 9 Then
                 Exit For
             End If
-            list_str_date = ""
+            list_str_icon = ""
             Select Case list_type(i)
                 Case 0
-                    list_str_date = "<img src=/user/fritz/Callinfailed.png>"
+                    list_str_icon = "<img src=/user/fritz/Callinfailed.png>"
                 Case 1
-                    list_str_date = "<img src=/user/fritz/Callinfailed.png>"
+                    list_str_icon = "<img src=/user/fritz/Callinfailed.png>"
                 Case 2
-                    list_str_date = "<img src=/user/fritz/Callin.png>"
+                    list_str_icon = "<img src=/user/fritz/Callin.png>"
                 Case 3
-                    list_str_date = "<img src=/user/fritz/Callout.png>"
+                    list_str_icon = "<img src=/user/fritz/Callout.png>"
             End Select
 
             voicebox_str_date = list_date(i).Substring(6, 2) + "." + list_date(i).Substring(4, 2) + "." + list_date(i).Substring(0, 4) + " " + list_time(i).Substring(0, 2) + ":" + list_time(i).Substring(2, 2) + ":" + list_time(i).Substring(4, 2)
@@ -303,10 +303,10 @@ Public Class Form1
                 End If
                 ' Only the data cells are HTML-encoded. The icon and duration markup is built
                 ' here.
-                voicebox_str_number = voicebox_str_number + "<tr><td>" + list_str_date + "</td><td>" + System.Net.WebUtility.HtmlEncode(voicebox_str_date) + "</td><td>" + System.Net.WebUtility.HtmlEncode(list_number(i)) + "</td><td>" + System.Net.WebUtility.HtmlEncode(list_name(i)) + "<td>" + System.Net.WebUtility.HtmlEncode(list_int_number(i)) + "</td><td>" + list_str_duration + "</td></tr>"
+                voicebox_str_number = voicebox_str_number + "<tr><td>" + list_str_icon + "</td><td>" + System.Net.WebUtility.HtmlEncode(voicebox_str_date) + "</td><td>" + System.Net.WebUtility.HtmlEncode(list_number(i)) + "</td><td>" + System.Net.WebUtility.HtmlEncode(list_name(i)) + "<td>" + System.Net.WebUtility.HtmlEncode(list_int_number(i)) + "</td><td>" + list_str_duration + "</td></tr>"
             Else
                 list_str_duration = "00:00"
-                voicebox_str_number = voicebox_str_number + "<tr><td>" + list_str_date + "</td><td>" + System.Net.WebUtility.HtmlEncode(voicebox_str_date) + "</td><td>" + System.Net.WebUtility.HtmlEncode(list_number(i)) + "</td><td>" + System.Net.WebUtility.HtmlEncode(list_name(i)) + "<td>" + System.Net.WebUtility.HtmlEncode(list_int_number(i)) + "</td><td>" + list_str_duration + "</td></tr>"
+                voicebox_str_number = voicebox_str_number + "<tr><td>" + list_str_icon + "</td><td>" + System.Net.WebUtility.HtmlEncode(voicebox_str_date) + "</td><td>" + System.Net.WebUtility.HtmlEncode(list_number(i)) + "</td><td>" + System.Net.WebUtility.HtmlEncode(list_name(i)) + "<td>" + System.Net.WebUtility.HtmlEncode(list_int_number(i)) + "</td><td>" + list_str_duration + "</td></tr>"
             End If
         Next i
 
