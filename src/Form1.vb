@@ -114,7 +114,7 @@ Public Class Form1
         Dim count As Integer
         Dim i As Integer
         Dim row As DataRow
-        Dim row_count As Integer
+        Dim row_index As Integer
         Dim ex As Exception
 
         Dim list_str_icon As String
@@ -146,12 +146,12 @@ Public Class Form1
 
             vb_dt = vb_ds.Tables(0)
 
-            row_count = vb_dt.Rows.Count - 1
+            row_index = vb_dt.Rows.Count - 1
 
             ' Rows are read from last to first, so index 0 of every array is the newest row. With
             ' three rows, i = 0, 1, 2 reads rows 2, 1, 0.
             For i = 0 To vb_dt.Rows.Count - 1
-                row = vb_dt.Rows(row_count)
+                row = vb_dt.Rows(row_index)
                 ' A row counts as a voicebox message only when column 11 is set. Among those, the
                 ' ones whose column 2 is 4 are counted as new.
                 If Not IsDBNull(row(11)) Then
@@ -206,7 +206,7 @@ Public Class Form1
                     ReDim Preserve list_type(list_type.Length)
                     ReDim Preserve list_name(list_name.Length)
                 End If
-                row_count -= 1
+                row_index -= 1
             Next
         Catch ex
             ' A connection left open by a failed Fill could not be opened by the next event.
