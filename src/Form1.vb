@@ -239,7 +239,7 @@ Public Class Form1
             ' minutes and seconds, so time "143005" shows as "14:30:05". Index 0 is the newest
             ' message.
             ips_I_soap.SetValue(id_ab_date, voicebox_date(0).Substring(6, 2) + "." + voicebox_date(0).Substring(4, 2) + "." + voicebox_date(0).Substring(0, 4) + " " + voicebox_time(0).Substring(0, 2) + ":" + voicebox_time(0).Substring(2, 2) + ":" + voicebox_time(0).Substring(4, 2))
-            ips_I_soap.SetValue(id_ab_number, voicebox_number(0).ToString())
+            ips_I_soap.SetValue(id_ab_number, voicebox_number(0))
         Else
             ips_I_soap.SetValue(id_ab_msg, "0/0")
             ips_I_soap.SetValue(id_ab_date, "-")
@@ -272,7 +272,6 @@ Public Class Form1
         ips_I_soap.SetValue(id_path, voicebox_str_fname)
         ips_I_soap.SetValue(id_count, voicebox_number.Length)
 
-        voicebox_str_number = ""
         voicebox_str_number = "<table width='95%' align='center'><tr><td></td><td><b>Datum</b></td><td><b>Rufnummer</b></td><td><b>Kontakt</b></td><td><b>Nebenstelle</b></td><td><b>Nachricht</b></td></tr>"
 
         For i = 0 To list_number.Length - 1
@@ -497,7 +496,7 @@ Namespace IPS
                     ' The message box blocks this loop until it is closed. Afterwards a lost
                     ' session is replaced; a server that can't be reached or a failed restart is
                     ' ignored, so the next pass tries again.
-                    MessageBox.Show("Fehler im IPS-COM-Thread:" + vbCrLf + ex.Message.ToString() + vbCrLf + If(ex.InnerException Is Nothing, "", ex.InnerException.ToString()), "Fehler", MessageBoxButtons.OK)
+                    MessageBox.Show("Fehler im IPS-COM-Thread:" + vbCrLf + ex.Message + vbCrLf + If(ex.InnerException Is Nothing, "", ex.InnerException.ToString()), "Fehler", MessageBoxButtons.OK)
                     Try
                         If Not ips_I_soap.IsSessionValid(ips_C_str_id) Then
                             ips_C_str_id = ips_I_soap.StartSession(IIPSSOAPServerservice.TIPSFilterType.ftExcludeFilter)
